@@ -90,7 +90,7 @@ Public Class CycleSettingsForm
         My.Settings.Save()
 
         ' Get information about the image to display
-        Dim objImg As New Bitmap(url)
+        Dim objImg As New Bitmap(url.Replace("\", IO.Path.DirectorySeparatorChar))
 
         ' If no image file is returned, then get outta here...
         If objImg Is Nothing Then
@@ -315,7 +315,7 @@ Public Class CycleSettingsForm
         Else
             tmrup.Enabled = False
         End If
-        Me.Visible = False
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Hide))
     End Sub
     Public Function relist()
         On Error GoTo k
@@ -330,7 +330,7 @@ Public Class CycleSettingsForm
             If ".jpg .bmp .gif".IndexOf(strExtension) > -1 AndAlso _
                Not strFile.EndsWith("www_elnotix_com.bmp") AndAlso _
                 strFile <> My.Settings.LastImageShown Then
-                strFile = strFile.Replace(Me.picturesPathTextBox.Text, "") : strFile = strFile.Replace("\", "")
+                strFile = strFile.Replace(Me.picturesPathTextBox.Text, "") : strFile = strFile.Replace(IO.Path.DirectorySeparatorChar, "")
                 Me.listb.Items.Add(strFile)
             End If
         Next
@@ -418,7 +418,7 @@ k:
         End If
 
         pbox1.SizeMode = PictureBoxSizeMode.StretchImage
-        MyImage = New Bitmap(fileToDisplay)
+        MyImage = New Bitmap(fileToDisplay.Replace("\", IO.Path.DirectorySeparatorChar))
         pbox1.ClientSize = New Size(xSize, ySize)
         pbox1.Image = DirectCast(MyImage, Image)
     End Sub
@@ -431,7 +431,7 @@ k:
         End If
 
         pbox2.SizeMode = PictureBoxSizeMode.StretchImage
-        MyImage2 = New Bitmap(fileToDisplay)
+        MyImage2 = New Bitmap(fileToDisplay.Replace("\", IO.Path.DirectorySeparatorChar))
         pbox2.ClientSize = New Size(xSize, ySize)
         pbox2.Image = DirectCast(MyImage2, Image)
     End Sub
@@ -444,7 +444,7 @@ k:
         End If
 
         pbox3.SizeMode = PictureBoxSizeMode.StretchImage
-        MyImage3 = New Bitmap(fileToDisplay)
+        MyImage3 = New Bitmap(fileToDisplay.Replace("\", IO.Path.DirectorySeparatorChar))
         pbox3.ClientSize = New Size(xSize, ySize)
         pbox3.Image = DirectCast(MyImage3, Image)
     End Sub

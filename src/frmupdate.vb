@@ -1,0 +1,3 @@
+Public Class frmupdate
+
+End Class
