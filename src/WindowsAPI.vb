@@ -6,6 +6,7 @@ Public Class WindowsAPI
     Private Const SPI_SETDESKWALLPAPER As Integer = 20
     Private Const SPIF_UPDATEINIFILE As Integer = &H1
     Private Const SPIF_SENDWININICHANGE As Integer = &H2
+    Private Const RunKey As String = "Software\Microsoft\Windows\CurrentVersion\Run"
 
     Private Declare Auto Function SystemParametersInfo Lib "user32" ( _
         ByVal uAction As Integer, _
@@ -60,6 +61,4 @@ Public Class WindowsAPI
         objKey.DeleteValue(name, False)
         objKey.Close()
     End Sub
-
-    Private Const RunKey As String = "Software\Microsoft\Windows\CurrentVersion\Run"
 End Class

@@ -39,6 +39,13 @@ Public Class Program
         Application.DoEvents()
     End Sub
 
+    '' Starts on two images, so that both changes of the start find one.
+    Public Sub StartOnTwoImages()
+        Image("a.bmp", 40, 30)
+        Image("b.bmp", 50, 40)
+        Start()
+    End Sub
+
     '' A control or component of the form, by its name.
     Public Function Part(ByVal name As String) As Object
         Return Form.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form, Nothing)

@@ -5,9 +5,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub StartChangesTheBackgroundListsTheFolderAndHides()
-        Image("a.bmp", 40, 30)
-        Image("b.bmp", 50, 40)
-        Start()
+        StartOnTwoImages()
 
         Assert.IsType(Of Global.ElnoTix.CycleSettingsForm)(Form)
         Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "www_elnotix_com.bmp")))
@@ -20,9 +18,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub ShowSettingsShowsTheWindowAndCloseHidesItAndSaves()
-        Image("a.bmp", 40, 30)
-        Image("b.bmp", 50, 40)
-        Start()
+        StartOnTwoImages()
 
         Part("showSettingsToolStripMenuItem").PerformClick()
         Assert.True(Form.Visible)
@@ -34,9 +30,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub AutostartCheckboxAddsAndRemovesTheRunValue()
-        Image("a.bmp", 40, 30)
-        Image("b.bmp", 50, 40)
-        Start()
+        StartOnTwoImages()
         Dim run As String = "Software\Microsoft\Windows\CurrentVersion\Run"
 
         Part("autostartCheckbox").Checked = False
