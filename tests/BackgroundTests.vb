@@ -65,6 +65,8 @@ Public Class BackgroundTests
 
         Raise(Part("pbox2"), "OnClick")
         Assert.Equal(sizeOf(0), Wallpaper())
+        list.SelectedIndex = 1
+        Assert.Equal(sizeOf(0), Part("pbox3").Image.Size)
     End Sub
 
     <Fact>
