@@ -101,6 +101,7 @@ Public Class CycleSettingsForm
         ' We've got the "next" image file to show, now show it
         Dim objStyle As DesktopBackgroundStyle = DetermineImageStyle(objImg)
         WindowsAPI.SetDesktopBackground(objImg, objStyle)
+        objImg.Dispose()
 
     End Sub
 
@@ -126,6 +127,7 @@ Public Class CycleSettingsForm
         ' We've got the "next" image file to show, now show it
         Dim objStyle As DesktopBackgroundStyle = DetermineImageStyle(objImg)
         WindowsAPI.SetDesktopBackground(objImg, objStyle)
+        objImg.Dispose()
 
     End Sub
 
@@ -151,8 +153,8 @@ Public Class CycleSettingsForm
         Dim List As System.Collections.Generic.List(Of String) = New System.Collections.Generic.List(Of String)()
         For Each strFile As String In astrFiles
 
-            strExtension = strFile.Substring(strFile.LastIndexOf("."))
-            If ".jpg .bmp .gif".IndexOf(strExtension) > -1 AndAlso _
+            strExtension = IO.Path.GetExtension(strFile).ToLower()
+            If strExtension <> "" AndAlso ".jpg .bmp .gif".IndexOf(strExtension) > -1 AndAlso _
                Not strFile.EndsWith("www_elnotix_com.bmp") AndAlso _
                 strFile <> My.Settings.LastImageShown Then
                 List.Add(strFile)
@@ -160,6 +162,7 @@ Public Class CycleSettingsForm
 
         Next
 
+        If List.Count = 0 AndAlso Array.IndexOf(astrFiles, My.Settings.LastImageShown) > -1 Then List.Add(My.Settings.LastImageShown)
         If List.Count = 0 Then Return Nothing
 
 
@@ -326,8 +329,8 @@ Public Class CycleSettingsForm
         ' Only display pictures with the given file extensions
         Dim strExtension As String
         For Each strFile As String In astrFiles
-            strExtension = strFile.Substring(strFile.LastIndexOf("."))
-            If ".jpg .bmp .gif".IndexOf(strExtension) > -1 AndAlso _
+            strExtension = IO.Path.GetExtension(strFile).ToLower()
+            If strExtension <> "" AndAlso ".jpg .bmp .gif".IndexOf(strExtension) > -1 AndAlso _
                Not strFile.EndsWith("www_elnotix_com.bmp") AndAlso _
                 strFile <> My.Settings.LastImageShown Then
                 strFile = strFile.Replace(Me.picturesPathTextBox.Text, "") : strFile = strFile.Replace(IO.Path.DirectorySeparatorChar, "")
@@ -476,6 +479,7 @@ k:
         Dim rtr As Boolean = False
         On Error GoTo e
         Dim filePath As String
+        Dim fileStream As IO.FileStream = Nothing
         Dim req As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
         Dim rep As Net.HttpWebResponse = DirectCast(req.GetResponse, System.Net.HttpWebResponse)
         Dim filename As String = rep.ResponseUri.PathAndQuery
@@ -500,7 +504,7 @@ k:
         If rtr Then
             Dim responseStream As IO.Stream = rep.GetResponseStream()
             Dim bbytesBuffer As Byte() = New Byte(100000000) {}
-            Dim fileLength As Integer = CInt(rep.ContentLength)
+            Dim fileLength As Integer = If(rep.ContentLength < 0, bbytesBuffer.Length, CInt(rep.ContentLength))
             Dim offset As Integer = 0
             While fileLength > 0
                 Dim read As Integer = responseStream.Read(bbytesBuffer, offset, fileLength)
@@ -512,7 +516,7 @@ k:
                 fileLength -= read
             End While
 
-            Dim fileStream As New IO.FileStream(filePath, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            fileStream = New IO.FileStream(filePath, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
             fileStream.Write(bbytesBuffer, 0, offset)
             responseStream.Close() : fileStream.Close()
             If Not checke Then
@@ -522,8 +526,11 @@ k:
         End If
         lastup = filePath
         rep.Close()
-e:
         Return rtr
+e:
+        If fileStream IsNot Nothing Then fileStream.Close()
+        If rep IsNot Nothing Then rep.Close()
+        Return False
     End Function
     Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Call relist()

@@ -23,6 +23,12 @@ Public Class BackgroundTests
         Part("cycleButton").PerformClick()
         Assert.Equal(c, Settings.LastImageShown)
         Assert.Equal(New Size(60, 50), Wallpaper())
+
+        ' Extensions in upper case count too
+        IO.File.Move(c, IO.Path.Combine(Folder, "sub/C.GIF"))
+        Settings.LastImageShown = b
+        Part("cycleButton").PerformClick()
+        Assert.Equal(IO.Path.Combine(Folder, "sub/C.GIF"), Settings.LastImageShown)
     End Sub
 
     <Fact>
@@ -67,6 +73,10 @@ Public Class BackgroundTests
         Assert.Equal(sizeOf(0), Wallpaper())
         list.SelectedIndex = 1
         Assert.Equal(sizeOf(0), Part("pbox3").Image.Size)
+
+        Image("D.JPG", 40, 40)
+        Part("Button2").PerformClick()
+        Assert.Contains("D.JPG", list.Items.Cast(Of String))
     End Sub
 
     <Fact>

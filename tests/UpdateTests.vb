@@ -2,12 +2,12 @@ Public Class UpdateTests
     Inherits Program
 
     '' Starts the site's stand-in on a free loopback port and points the web proxy at it.
-    Private Sub ServeSite(ByVal site As String)
+    Private Sub ServeSite(ByVal site As String, Optional ByVal mode As String = "")
         Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         probe.Start()
         Dim port As String = CType(probe.LocalEndpoint, Net.IPEndPoint).Port.ToString()
         probe.Stop()
-        Dim server As New Threading.Thread(Sub() Global.Site.Server.Main({site, port}))
+        Dim server As New Threading.Thread(Sub() Global.Site.Server.Main({site, port, mode}))
         server.IsBackground = True
         server.Start()
         For tries As Integer = 1 To 50
@@ -44,5 +44,11 @@ Public Class UpdateTests
         IO.File.SetLastWriteTimeUtc(Image("site/late.jpg", 5, 5), Date.UtcNow.AddMinutes(-1.5))
         Part("cmdup").PerformClick()
         Assert.False(IO.File.Exists(IO.Path.Combine(Folder, "late.jpg")))
+
+        ' A site that sends the new wallpaper in chunks, with no length
+        IO.File.SetLastWriteTimeUtc(Image("site/chunked.jpg", 7, 7), Date.UtcNow)
+        ServeSite(IO.Path.Combine(Folder, "site"), "chunked")
+        Part("cmdup").PerformClick()
+        Assert.Equal(New Size(7, 7), New Bitmap(IO.Path.Combine(Folder, "chunked.jpg")).Size)
     End Sub
 End Class

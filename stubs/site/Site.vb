@@ -3,9 +3,10 @@
 '' It serves a folder of wallpapers on a loopback port; ElnoTix reaches it
 '' through http_proxy:
 ''   /wall/go-go-N.jpg  redirects to /wall/<the N-th newest file>, or 404
-''   /wall/<name>       sends that file with its Content-Length
+''   /wall/<name>       sends that file with its Content-Length, or with
+''                      "chunked", in chunks without a length, as many servers do
 ''
-'' Usage: mono Site.exe <folder> <port>
+'' Usage: mono Site.exe <folder> <port> [chunked]
 ''
 Public Module Server
 
@@ -17,7 +18,7 @@ Public Module Server
         Do
             Dim context As Net.HttpListenerContext = listener.GetContext()
             Try
-                Answer(folder, context)
+                Answer(folder, context, args.Length > 2 AndAlso args(2) = "chunked")
             Catch ex As Exception
                 Console.Error.WriteLine(ex.Message)
             End Try
@@ -25,7 +26,7 @@ Public Module Server
         Loop
     End Sub
 
-    Private Sub Answer(ByVal folder As String, ByVal context As Net.HttpListenerContext)
+    Private Sub Answer(ByVal folder As String, ByVal context As Net.HttpListenerContext, ByVal chunked As Boolean)
         Dim path As String = Uri.UnescapeDataString(context.Request.Url.AbsolutePath)
         Dim response As Net.HttpListenerResponse = context.Response
         Dim files() As IO.FileInfo = New IO.DirectoryInfo(folder).GetFiles()
@@ -42,7 +43,7 @@ Public Module Server
         ElseIf path.StartsWith("/wall/") AndAlso Array.Exists(files, Function(f) f.Name = name) Then
             Dim data() As Byte = IO.File.ReadAllBytes(IO.Path.Combine(folder, name))
             response.ContentType = "image/jpeg"
-            response.ContentLength64 = data.Length
+            If chunked Then response.SendChunked = True Else response.ContentLength64 = data.Length
             response.OutputStream.Write(data, 0, data.Length)
             Return
         End If
