@@ -162,7 +162,7 @@ Public Class CycleSettingsForm
 
         Next
 
-        If List.Count = 0 AndAlso Array.IndexOf(astrFiles, My.Settings.LastImageShown) > -1 Then List.Add(My.Settings.LastImageShown)
+        If List.Count = 0 AndAlso astrFiles IsNot Nothing AndAlso Array.IndexOf(astrFiles, My.Settings.LastImageShown) > -1 Then List.Add(My.Settings.LastImageShown)
         If List.Count = 0 Then Return Nothing
 
 
