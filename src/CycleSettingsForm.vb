@@ -423,7 +423,7 @@ k:
         pbox1.SizeMode = PictureBoxSizeMode.StretchImage
         MyImage = New Bitmap(fileToDisplay.Replace("\", IO.Path.DirectorySeparatorChar))
         pbox1.ClientSize = New Size(xSize, ySize)
-        pbox1.Image = DirectCast(MyImage, Image)
+        pbox1.Image = MyImage
     End Sub
 
     Public Sub ShowMyImage2(ByVal fileToDisplay As String, ByVal xSize As Integer, ByVal ySize As Integer)
@@ -436,7 +436,7 @@ k:
         pbox2.SizeMode = PictureBoxSizeMode.StretchImage
         MyImage2 = New Bitmap(fileToDisplay.Replace("\", IO.Path.DirectorySeparatorChar))
         pbox2.ClientSize = New Size(xSize, ySize)
-        pbox2.Image = DirectCast(MyImage2, Image)
+        pbox2.Image = MyImage2
     End Sub
 
     Public Sub ShowMyImage3(ByVal fileToDisplay As String, ByVal xSize As Integer, ByVal ySize As Integer)
@@ -449,7 +449,7 @@ k:
         pbox3.SizeMode = PictureBoxSizeMode.StretchImage
         MyImage3 = New Bitmap(fileToDisplay.Replace("\", IO.Path.DirectorySeparatorChar))
         pbox3.ClientSize = New Size(xSize, ySize)
-        pbox3.Image = DirectCast(MyImage3, Image)
+        pbox3.Image = MyImage3
     End Sub
 
     Private Sub pbox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbox2.Click
