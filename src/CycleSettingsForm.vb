@@ -150,24 +150,24 @@ Public Class CycleSettingsForm
 
         ' Only display pictures with the given file extensions
         Dim strExtension As String
-        Dim List As System.Collections.Generic.List(Of String) = New System.Collections.Generic.List(Of String)()
+        Dim lstImageFiles As System.Collections.Generic.List(Of String) = New System.Collections.Generic.List(Of String)()
         For Each strFile As String In astrFiles
 
             strExtension = IO.Path.GetExtension(strFile).ToLower()
             If strExtension <> "" AndAlso ".jpg .bmp .gif".IndexOf(strExtension) > -1 AndAlso _
                Not strFile.EndsWith("www_elnotix_com.bmp") AndAlso _
                 strFile <> My.Settings.LastImageShown Then
-                List.Add(strFile)
+                lstImageFiles.Add(strFile)
             End If
 
         Next
 
-        If List.Count = 0 AndAlso astrFiles IsNot Nothing AndAlso Array.IndexOf(astrFiles, My.Settings.LastImageShown) > -1 Then List.Add(My.Settings.LastImageShown)
-        If List.Count = 0 Then Return Nothing
+        If lstImageFiles.Count = 0 AndAlso astrFiles IsNot Nothing AndAlso Array.IndexOf(astrFiles, My.Settings.LastImageShown) > -1 Then lstImageFiles.Add(My.Settings.LastImageShown)
+        If lstImageFiles.Count = 0 Then Return Nothing
 
 
         ' Get a random index into the array
-        Dim strFilePath As String = List.Item(rnd.Next(List.Count))
+        Dim strFilePath As String = lstImageFiles.Item(rnd.Next(lstImageFiles.Count))
 
         ' Update our data with the newly-selected image
         My.Settings.LastImageShown = strFilePath
@@ -200,21 +200,21 @@ Public Class CycleSettingsForm
         screenWidth = Windows.Forms.Screen.PrimaryScreen.Bounds.Width
 
         ' Compare the images to see which category it falls in
-        Dim istrImageDimension As String
+        Dim strImageStyle As String
         If imgWidth > screenWidth OrElse imgHeight > screenHeight Then
             ' Image is bigger than the desktop
-            istrImageDimension = Me.largerImagesComboBox.Text
+            strImageStyle = Me.largerImagesComboBox.Text
         ElseIf imgWidth <= thresholdSize AndAlso _
                imgHeight <= thresholdSize Then
             ' Image is no bigger than the threshold size
-            istrImageDimension = Me.smallestImagesComboBox.Text
+            strImageStyle = Me.smallestImagesComboBox.Text
         Else
             ' Image is smaller than the desktop
-            istrImageDimension = Me.smallImagesComboBox.Text
+            strImageStyle = Me.smallImagesComboBox.Text
         End If
 
         ' Parse the DesktopBackground style based on the string representation
-        Return [Enum].Parse(GetType(DesktopBackgroundStyle), istrImageDimension)
+        Return [Enum].Parse(GetType(DesktopBackgroundStyle), strImageStyle)
     End Function
 
     ''
@@ -475,7 +475,7 @@ k:
         ul = "http://elnotix.example/wall/go-go-" & ul
         Return ul
     End Function
-    Public Function download(ByVal url As String, ByVal checke As Boolean) As Boolean
+    Public Function download(ByVal url As String, ByVal checkExisting As Boolean) As Boolean
         Dim rtr As Boolean = False
         On Error GoTo e
         Dim filePath As String
@@ -494,7 +494,7 @@ k:
             Return False
         End If
         rtr = True
-        If checke Then
+        If checkExisting Then
             If IO.File.Exists(filePath) Then
                 rtr = False
             Else
@@ -503,11 +503,11 @@ k:
         End If
         If rtr Then
             Dim responseStream As IO.Stream = rep.GetResponseStream()
-            Dim bbytesBuffer As Byte() = New Byte(100000000) {}
-            Dim fileLength As Integer = If(rep.ContentLength < 0, bbytesBuffer.Length, CInt(rep.ContentLength))
+            Dim bytesBuffer As Byte() = New Byte(100000000) {}
+            Dim fileLength As Integer = If(rep.ContentLength < 0, bytesBuffer.Length, CInt(rep.ContentLength))
             Dim offset As Integer = 0
             While fileLength > 0
-                Dim read As Integer = responseStream.Read(bbytesBuffer, offset, fileLength)
+                Dim read As Integer = responseStream.Read(bytesBuffer, offset, fileLength)
                 If read = 0 Then
                     Exit While
                 End If
@@ -517,9 +517,9 @@ k:
             End While
 
             fileStream = New IO.FileStream(filePath, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
-            fileStream.Write(bbytesBuffer, 0, offset)
+            fileStream.Write(bytesBuffer, 0, offset)
             responseStream.Close() : fileStream.Close()
-            If Not checke Then
+            If Not checkExisting Then
                 Call NewDesktop(filePath)
             End If
 
@@ -608,7 +608,7 @@ e:
 
     End Sub
     Public Sub updatewp()
-        Dim down As Boolean = False, err As Byte = 0
+        Dim down As Boolean = False, failures As Byte = 0
         Dim ul As String = "http://elnotix.example/wall/go-go-"
         If Me.Visible Then
             frmupdate.Show()
@@ -618,9 +618,9 @@ e:
         For ic = 0 To 9
             down = download(ul & ic & ".jpg", True)
             If Not down Then
-                err = err + 1
+                failures = failures + 1
             End If
-            If err = 2 Then
+            If failures = 2 Then
                 Exit For
             End If
             If Me.Visible Then
